@@ -12,12 +12,12 @@ Partial Public Class UserControlLM
     Private Sub TextBox1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Input.KeyEventArgs) Handles TextBox1.KeyUp
 
         If languageselected = 1 Then
-            If e.Key = Key.A Then ''Select All
+            If e.Key = Key.A AndAlso controlON = True Then ''Select All
                 If controlON = True Then
                     TextBoxWord.SelectAll()
                     TextBoxWord.Focus()
                 End If
-            ElseIf e.Key = Key.C Then ''Copy
+            ElseIf e.Key = Key.C AndAlso controlON = True Then ''Copy
                 If controlON = True Then
 
                     Try
@@ -30,7 +30,7 @@ Partial Public Class UserControlLM
                     End Try
 
                 End If
-            ElseIf e.Key = Key.V Then ''Paste
+            ElseIf e.Key = Key.V AndAlso controlON = True Then ''Paste
                 If controlON = True Then
 
                     Try
@@ -43,7 +43,7 @@ Partial Public Class UserControlLM
                     End Try
 
                 End If
-            ElseIf e.Key = Key.X Then ''Cut  
+            ElseIf e.Key = Key.X AndAlso controlON = True Then ''Cut  
                 If controlON = True Then
 
                     Try
