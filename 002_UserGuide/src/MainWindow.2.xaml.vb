@@ -76,7 +76,7 @@ Partial Public Class MainWindow
     ''' ProcessStartInfo defaults UseShellExecute to True, so the program registered for the URI's
     ''' scheme opens it.
     ''' </summary>
-    Private Sub Company_RequestNavigate(sender As Object, e As RequestNavigateEventArgs)
+    Private Sub Company_RequestNavigate(sender As Object, e As RequestNavigateEventArgs) Handles Company.RequestNavigate
         Try
             Process.Start(New ProcessStartInfo(e.Uri.AbsoluteUri))
             ' This is set only after Process.Start returns, so a failed launch leaves the event
@@ -88,7 +88,7 @@ Partial Public Class MainWindow
             MessageBox.Show("Could not open the default Web browser!")
         End Try
     End Sub
-    Private Sub Ralvalix_RequestNavigate(sender As Object, e As RequestNavigateEventArgs)
+    Private Sub Ralvalix_RequestNavigate(sender As Object, e As RequestNavigateEventArgs) Handles Ralvalix.RequestNavigate
         Try
             Process.Start(New ProcessStartInfo(e.Uri.AbsoluteUri))
             e.Handled = True
@@ -96,7 +96,7 @@ Partial Public Class MainWindow
             MessageBox.Show("Could not open the default Web browser!")
         End Try
     End Sub
-    Private Sub Siyabas_RequestNavigate(sender As Object, e As RequestNavigateEventArgs)
+    Private Sub Siyabas_RequestNavigate(sender As Object, e As RequestNavigateEventArgs) Handles Siyabas1.RequestNavigate
         Try
             Process.Start(New ProcessStartInfo(e.Uri.AbsoluteUri))
             e.Handled = True
@@ -107,7 +107,7 @@ Partial Public Class MainWindow
     ''' <summary>
     ''' The URI is opened exactly as in the browser handlers; only the failure message differs.
     ''' </summary>
-    Private Sub Emailer_RequestNavigate(sender As Object, e As RequestNavigateEventArgs)
+    Private Sub Emailer_RequestNavigate(sender As Object, e As RequestNavigateEventArgs) Handles Emailer2.RequestNavigate
         Try
             Process.Start(New ProcessStartInfo(e.Uri.AbsoluteUri))
             e.Handled = True

@@ -391,15 +391,17 @@ Partial Public Class MainWindow
     End Sub
     Private Sub DoubleAnimationR_Completed(sender As Object, e As EventArgs)
         If (languageselected = "sinhala") Then
-            ' Letters in this list keep img1R and img2R hidden. Except for "k" and "g", they still
-            ' run the move below. Every other Sinhala letter gets both images made visible with
-            ' whatever Source each last held.
+            ' Letters in this list have no right-hand step-2 picture, so img1R and img2R are left
+            ' as their click set them rather than shown with a stale picture. Except for "k" and
+            ' "g", they still run the move below. Every other Sinhala letter gets both images made
+            ' visible with the Source its click gave them.
             If (buttonName <> "b" And
             buttonName <> "c" And
             buttonName <> "d" And
             buttonName <> "g" And
             buttonName <> "j" And
-            buttonName <> "k" And buttonName <> "l" And buttonName <> "r" And buttonName <> "y") Then
+            buttonName <> "k" And buttonName <> "l" And buttonName <> "q" And buttonName <> "r" And
+            buttonName <> "w" And buttonName <> "y") Then
                 img1R.Visibility = Windows.Visibility.Visible
                 img2R.Visibility = Windows.Visibility.Visible
             End If
