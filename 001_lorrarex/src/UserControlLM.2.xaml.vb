@@ -37,6 +37,7 @@ Partial Public Class UserControlLM
                         ' GetText returns an empty string when the clipboard holds no text, so the
                         ' selection is then just removed.
                         TextBoxWord.SelectedText = System.Windows.Forms.Clipboard.GetText()
+                        TextBoxWord.Select(TextBoxWord.SelectionStart + TextBoxWord.SelectionLength, 0)
                         TextBoxWord.Focus()
                     Catch ex As Exception
                         System.Windows.Forms.MessageBox.Show("Clipboard access denied!")
@@ -386,6 +387,7 @@ Partial Public Class UserControlLM
                 If controlON = True Then
                     Try
                         TextBoxWord.SelectedText = System.Windows.Forms.Clipboard.GetText()
+                        TextBoxWord.Select(TextBoxWord.SelectionStart + TextBoxWord.SelectionLength, 0)
                         TextBoxWord.Focus()
                     Catch ex As Exception
                         System.Windows.Forms.MessageBox.Show("Clipboard access denied!")
@@ -565,6 +567,7 @@ Partial Public Class UserControlLM
                 ' Tab and Space are the only keys that clear TextBox1 in this handler, so the next
                 ' key starts from an empty input box.
                 TextBoxWord.SelectedText = "  "
+                TextBoxWord.Select(TextBoxWord.SelectionStart + TextBoxWord.SelectionLength, 0)
                 TextBox1.Text = ""
             ElseIf e.Key = Key.LeftShift Then
                 ' In a script mode, releasing Shift deletes any selected text.
@@ -575,6 +578,7 @@ Partial Public Class UserControlLM
                 TextBoxWord.SelectedText = ""
             ElseIf e.Key = Key.Space Then
                 TextBoxWord.SelectedText = " "
+                TextBoxWord.Select(TextBoxWord.SelectionStart + TextBoxWord.SelectionLength, 0)
                 TextBox1.Text = ""
             ElseIf e.Key = Key.LeftAlt Then
             ElseIf e.Key = Key.RightAlt Then
