@@ -45,7 +45,13 @@ Public Class RibbonLM
             ' must start with one.
             System.Diagnostics.Process.Start(firstRunDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
             Catch ex As Exception
-                System.Windows.MessageBox.Show("User Guide not found!")
+                ' As in Button5_Click, the other Program Files folder is tried next.
+                Try
+                    Dim firstRunDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
+                    System.Diagnostics.Process.Start(firstRunDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
+                Catch ex2 As Exception
+                    System.Windows.MessageBox.Show("User Guide not found!")
+                End Try
             End Try
 
         End Sub

@@ -415,9 +415,9 @@ Partial Public Class UserControlLM
             Button15.Content = "ந"c
 
             ' Selects the one char before the caret and drops any wider selection. At the start of
-            ' the box nothing is selected, so ந is inserted rather than replacing anything. Only
-            ' one UTF-16 char is taken, so of a letter written with a vowel sign only its last
-            ' char is replaced.
+            ' the box no char is selected, so ந goes in at the caret, in place of any selection
+            ' there. Only one UTF-16 char is taken, so of a letter written with a vowel sign only
+            ' its last char is replaced.
             If (TextBoxWord.SelectionStart > 0) Then
                 TextBoxWord.Select(TextBoxWord.SelectionStart - 1, 1)
             End If

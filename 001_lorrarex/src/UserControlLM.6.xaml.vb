@@ -107,11 +107,8 @@ Partial Public Class UserControlLM
                     TextBoxWord.Select(TextBoxWord.SelectionStart + 1, 0)
                     clearButtons()
                 ElseIf Button10.Content = "०"c Then
-                    ' A sign needs a preceding letter, so nothing is inserted at the start of the
-                    ' text.
-                    If TextBoxWord.SelectionStart > 0 Then
-                        TextBoxWord.SelectedText = Button11.Content
-                    End If
+                    ' A digit needs no preceding letter, so it goes in at the start of the text too.
+                    TextBoxWord.SelectedText = Button11.Content
                 ElseIf Button10.Content = "अधिक" Then
                     ' Stores the letter and inserts a virama at the caret, leaving a half-form of
                     ' one character that the next press can build on.
@@ -234,9 +231,7 @@ Partial Public Class UserControlLM
                         End If
                     End If
                 ElseIf Button10.Content = "०"c Then
-                    If TextBoxWord.SelectionStart > 0 Then
-                        TextBoxWord.SelectedText = Button12.Content
-                    End If
+                    TextBoxWord.SelectedText = Button12.Content
                 ElseIf Button10.Content = "अधिक" Then
                     Button17.Content = Button12.Content & "ं"c
                     Button19.Content = Button12.Content & "ँ"c

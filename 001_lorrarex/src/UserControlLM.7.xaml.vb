@@ -36,9 +36,7 @@ Partial Public Class UserControlLM
 
                 ElseIf Button10.Content = "०" Then
 
-                    If TextBoxWord.SelectionStart > 0 Then
-                        TextBoxWord.SelectedText = CStr(Button13.Content)
-                    End If
+                    TextBoxWord.SelectedText = CStr(Button13.Content)
 
 
                 ElseIf Button10.Content = "अधिक" Then
@@ -446,12 +444,12 @@ Partial Public Class UserControlLM
 
                     ElseIf currentCount = 2 Then
                         If TextBoxWord.SelectionStart > 1 Then
-                            ' The prefix and the key go in two positions back. Then the two
-                            ' characters before the new selection start are removed. current is
-                            ' cleared so this happens only once.
+                            ' The prefix and the key go in two positions back. Then the old
+                            ' prefix, now just after them, is removed. current is cleared so this
+                            ' happens only once.
                             TextBoxWord.Select(TextBoxWord.SelectionStart - 2, 0)
                             TextBoxWord.SelectedText = CStr(current & Button15.Content)
-                            TextBoxWord.Select(TextBoxWord.SelectionStart - 2, 2)
+                            TextBoxWord.Select(TextBoxWord.SelectionStart + TextBoxWord.SelectionLength, 2)
                             TextBoxWord.SelectedText = ""
 
                             current = ""

@@ -362,7 +362,7 @@ Partial Public Class UserControlLM
                     If TextBoxWord.SelectionStart > 1 Then
                         TextBoxWord.Select(TextBoxWord.SelectionStart - 2, 0)
                         TextBoxWord.SelectedText = current & Button15.Content
-                        TextBoxWord.Select(TextBoxWord.SelectionStart - 2, 2)
+                        TextBoxWord.Select(TextBoxWord.SelectionStart + TextBoxWord.SelectionLength, 2)
                         TextBoxWord.SelectedText = ""
                         ' Cleared so the pending prefix is merged into one consonant only.
                         current = ""
@@ -435,9 +435,7 @@ Partial Public Class UserControlLM
                         End If
                     End If
                 ElseIf Button10.Content = "०"c Then
-                    If TextBoxWord.SelectionStart > 0 Then
-                        TextBoxWord.SelectedText = Button17.Content
-                    End If
+                    TextBoxWord.SelectedText = Button17.Content
                 ElseIf Button10.Content = "अधिक" Then
                     If TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button17.Content

@@ -95,9 +95,7 @@ Partial Public Class UserControlLM
                         End If
                     End If
                 ElseIf Button10.Content = "०"c Then
-                    If Me.TextBoxWord.SelectionStart > 0 Then
-                        Me.TextBoxWord.SelectedText = Button18.Content
-                    End If
+                    Me.TextBoxWord.SelectedText = Button18.Content
                 ElseIf Button10.Content = "अधिक" Then
                     ' The follow-up offers are set before clearButtons2, which leaves Button17 and
                     ' Button19 alone, so they stay visible after the clear.
@@ -282,9 +280,7 @@ Partial Public Class UserControlLM
                     Button17.Content = "ऎं"
                     Button19.Content = "ऎँ"
                 ElseIf Button10.Content = "०"c Then
-                    If Me.TextBoxWord.SelectionStart > 0 Then
-                        Me.TextBoxWord.SelectedText = Button19.Content
-                    End If
+                    Me.TextBoxWord.SelectedText = Button19.Content
                 ElseIf Button10.Content = "अधिक" Then
                     If Me.TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button19.Content

@@ -376,8 +376,9 @@ Partial Public Class MainWindow
 
         ElseIf (languageselected = "devanagari") Then
             ' This branch shows both left images for every Devanagari letter and never re-enables
-            ' the buttons. For Devanagari, re-enabling happens only in DoubleAnimationD_Completed
-            ' ("f", "h", "v", "m", "y") and in DoubleAnimationD2_Completed ("z").
+            ' the buttons. For Devanagari, re-enabling happens in DoubleAnimationS_Completed (every
+            ' letter whose click starts StepS, "w" among them), in DoubleAnimationD_Completed ("f",
+            ' "h", "v", "m", "y") and in DoubleAnimationD2_Completed ("z").
             img1L.Visibility = Windows.Visibility.Visible
             img2L.Visibility = Windows.Visibility.Visible
 
