@@ -15,7 +15,7 @@ Partial Public Class UserControlLM
                 If (Button13.Content = "॥") Or (Button13.Content = "ऽ") Then
 
                     Button15.Content = Button13.Content
-                    TextBoxWord.SelectedText = CStr(Button13.Content)
+                    TextBoxWord.SelectedText = Button13.Content
                     clearButtons()
                     ' The +1 moves one position past the selection start. This places the caret
                     ' after the insertion only while the inserted text is one UTF-16 unit.
@@ -28,7 +28,7 @@ Partial Public Class UserControlLM
                         Button15.Content = Button13.Content
                         If TextBoxWord.SelectionStart > 0 Then
                             TextBoxWord.Select(TextBoxWord.SelectionStart - 1, 1)
-                            TextBoxWord.SelectedText = CStr(Button15.Content)
+                            TextBoxWord.SelectedText = Button15.Content
                     clearButtons()
                             TextBoxWord.Select(TextBoxWord.SelectionStart + 1, 0)
                         End If
@@ -36,7 +36,7 @@ Partial Public Class UserControlLM
 
                 ElseIf Button10.Content = "०" Then
 
-                    TextBoxWord.SelectedText = CStr(Button13.Content)
+                    TextBoxWord.SelectedText = Button13.Content
 
 
                 ElseIf Button10.Content = "अधिक" Then
@@ -109,12 +109,12 @@ Partial Public Class UserControlLM
 
 
                         Button15.Content = Button13.Content
-                        TextBoxWord.SelectedText = CStr(Button15.Content)
+                        TextBoxWord.SelectedText = Button15.Content
                         clearButtons()
                     End If
 
                 Else
-                    TextBoxWord.SelectedText = CStr(Button13.Content)
+                    TextBoxWord.SelectedText = Button13.Content
 
                     If Button13.Content = "්‍යූ" Then
                         otherPressed = True
@@ -174,11 +174,11 @@ Partial Public Class UserControlLM
                 End If
 
                 Button15.Content = Button14.Content
-                TextBoxWord.SelectedText = CStr(Button15.Content)
+                TextBoxWord.SelectedText = Button15.Content
                 clearButtons()
                 TextBoxWord.Select(TextBoxWord.SelectionStart + 1, 0)
             Else
-                TextBoxWord.SelectedText = CStr(Button14.Content)
+                TextBoxWord.SelectedText = Button14.Content
                 clearButtons()
 
                 TextBoxWord.SelectionLength() = 0
@@ -365,11 +365,11 @@ Partial Public Class UserControlLM
                 End If
 
                 Button15.Content = Button14.Content
-                TextBoxWord.SelectedText = CStr(Button15.Content)
+                TextBoxWord.SelectedText = Button15.Content
                 clearButtons()
                 TextBoxWord.Select(TextBoxWord.SelectionStart + 1, 0)
             Else
-                TextBoxWord.SelectedText = CStr(Button14.Content)
+                TextBoxWord.SelectedText = Button14.Content
                 clearButtons()
             End If
         End If
@@ -438,7 +438,7 @@ Partial Public Class UserControlLM
                             TextBoxWord.Select(TextBoxWord.SelectionStart - 1, 1)
 
 
-                            TextBoxWord.SelectedText = CStr(Button15.Content)
+                            TextBoxWord.SelectedText = Button15.Content
                             TextBoxWord.Select(TextBoxWord.SelectionStart + 1, 0)
                         End If
 
@@ -448,7 +448,7 @@ Partial Public Class UserControlLM
                             ' prefix, now just after them, is removed. current is cleared so this
                             ' happens only once.
                             TextBoxWord.Select(TextBoxWord.SelectionStart - 2, 0)
-                            TextBoxWord.SelectedText = CStr(current & Button15.Content)
+                            TextBoxWord.SelectedText = current & Button15.Content
                             TextBoxWord.Select(TextBoxWord.SelectionStart + TextBoxWord.SelectionLength, 2)
                             TextBoxWord.SelectedText = ""
 
@@ -480,7 +480,7 @@ Partial Public Class UserControlLM
 
                 If TextBoxWord.SelectionStart > 0 Then
                     TextBoxWord.Select(TextBoxWord.SelectionStart - 1, 1)
-                    TextBoxWord.SelectedText = CStr(Button15.Content)
+                    TextBoxWord.SelectedText = Button15.Content
                     TextBoxWord.Select(TextBoxWord.SelectionStart + 1, 0)
                 End If
                 Button10.Content = ""
@@ -497,7 +497,7 @@ Partial Public Class UserControlLM
 
                 ' Button15 shows "५" while "४" itself is inserted at the caret.
                 Button15.Content = "५"
-                TextBoxWord.SelectedText = CStr(Button14.Content)
+                TextBoxWord.SelectedText = Button14.Content
 
             ElseIf Button14.Content = "ि" Then
 
