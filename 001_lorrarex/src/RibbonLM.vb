@@ -4,9 +4,9 @@ Public Class RibbonLM
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button1.Click
         Try
-            Dim mainwindow1 As lorrarex.LanguageSelector1 = New LanguageSelector1
+            Dim selector1 As lorrarex.LanguageSelector1 = New LanguageSelector1
 
-            mainwindow1.Main()
+            selector1.Main()
         Catch ex As Exception
             ' Any exception from creating or running the selector reveals the error group, which
             ' stays visible until Button4 is clicked.
@@ -17,9 +17,9 @@ Public Class RibbonLM
 
     Private Sub Button2_Click(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button2.Click
         Try
-            Dim mainwindow2 As lorrarex.LanguageSelector2 = New LanguageSelector2
+            Dim selector2 As lorrarex.LanguageSelector2 = New LanguageSelector2
 
-            mainwindow2.Main()
+            selector2.Main()
         Catch ex As Exception
             Group4.Visible = True
         End Try
@@ -27,9 +27,9 @@ Public Class RibbonLM
 
     Private Sub Button3_Click(sender As System.Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button3.Click
         Try
-            Dim mainwindow3 As lorrarex.LanguageSelector3 = New LanguageSelector3
+            Dim selector3 As lorrarex.LanguageSelector3 = New LanguageSelector3
 
-            mainwindow3.Main()
+            selector3.Main()
         Catch ex As Exception
             Group4.Visible = True
             End Try
@@ -40,15 +40,15 @@ Public Class RibbonLM
         ' be started.
         Group4.Visible = False
         Try
-            Dim firstRunDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
+            Dim programFilesDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
             ' GetFolderPath returns the folder without a trailing backslash, so the relative path
             ' must start with one.
-            System.Diagnostics.Process.Start(firstRunDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
+            System.Diagnostics.Process.Start(programFilesDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
             Catch ex As Exception
                 ' As in Button5_Click, the other Program Files folder is tried next.
                 Try
-                    Dim firstRunDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
-                    System.Diagnostics.Process.Start(firstRunDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
+                    Dim programFilesDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
+                    System.Diagnostics.Process.Start(programFilesDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
                 Catch ex2 As Exception
                     System.Windows.MessageBox.Show("User Guide not found!")
                 End Try
@@ -59,12 +59,12 @@ Public Class RibbonLM
         Try
             ' Tried first; if starting the guide from this folder throws, the x86 Program Files
             ' folder is tried next.
-            Dim firstRunDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
-            System.Diagnostics.Process.Start(firstRunDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
+            Dim programFilesDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
+            System.Diagnostics.Process.Start(programFilesDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
         Catch ex As Exception
             Try
-                Dim firstRunDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
-                System.Diagnostics.Process.Start(firstRunDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
+                Dim programFilesDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86)
+                System.Diagnostics.Process.Start(programFilesDir + "\NorriTra-SriLanka\Liyana Mahaththaya Office\UserGuide.exe")
             Catch ex2 As Exception
                 ' Shown only after both folders have failed.
                 System.Windows.MessageBox.Show("User Guide not found!")

@@ -117,7 +117,7 @@ Partial Public Class UserControlLM
                         TextBoxWord.SelectedText = "्"
                         current = Button11.Content
                         currentCount = 1
-                        clearButtons3()
+                        clearButtonsKeepPending()
                     End If
                 ElseIf Button10.Content = "* अधिक *" Then
                     otherPressed = True
@@ -135,7 +135,7 @@ Partial Public Class UserControlLM
                     If TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button11.Content
                         TextBoxWord.SelectedText = "़"
-                        clearButtons2()
+                        clearButtonsKeepFollowUps()
                     End If
                 End If
             Else
@@ -238,7 +238,7 @@ Partial Public Class UserControlLM
                     If TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button12.Content
                         TextBoxWord.SelectedText = "ु"
-                        clearButtons2()
+                        clearButtonsKeepFollowUps()
                     End If
                 ElseIf Button10.Content = "* अधिक *" Then
                     Button17.Content = Button12.Content & "ं"c
@@ -246,7 +246,7 @@ Partial Public Class UserControlLM
                     If TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button12.Content
                         TextBoxWord.SelectedText = "ृ"
-                        clearButtons2()
+                        clearButtonsKeepFollowUps()
                     End If
                 Else
                     Button17.Content = Button12.Content & "ं"c
@@ -254,7 +254,7 @@ Partial Public Class UserControlLM
                     If TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button12.Content
                         TextBoxWord.SelectedText = "ॢ"
-                        clearButtons2()
+                        clearButtonsKeepFollowUps()
                     End If
                 End If
             Else

@@ -48,7 +48,7 @@ Partial Public Class UserControlLM
                 If TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button13.Content
                         TextBoxWord.SelectedText = "ू"
-                        clearButtons2()
+                        clearButtonsKeepFollowUps()
                     End If
 
                 ElseIf Button10.Content = "* अधिक *" Then
@@ -59,7 +59,7 @@ Partial Public Class UserControlLM
                         Button15.Content = Button13.Content
                         TextBoxWord.SelectedText = "ॄ"
 
-                        clearButtons2()
+                        clearButtonsKeepFollowUps()
                     End If
 
                 Else
@@ -69,7 +69,7 @@ Partial Public Class UserControlLM
                         Button15.Content = Button13.Content
                         TextBoxWord.SelectedText = "ॣ"
 
-                        clearButtons2()
+                        clearButtonsKeepFollowUps()
                     End If
 
                 End If

@@ -248,7 +248,7 @@ Partial Public Class UserControlLM
     Private Sub render16d()
         ' Button16 is cleared inside most branches below, so its original value is kept here for
         ' the caret step at the end.
-        Dim temp As String = Button16.Content
+        Dim pressedContent As String = Button16.Content
         If Button16.Content <> "" And Button16.Content <> "6" Then
 
             ' The vowel sign is inserted without replacing anything, and afterwards only the two
@@ -384,7 +384,7 @@ Partial Public Class UserControlLM
             End If
 
             ' Every key except the standalone vowel sign "ा" moves the caret one more position.
-            If temp <> "ा" Then
+            If pressedContent <> "ा" Then
                 TextBoxWord.Select(TextBoxWord.SelectionStart + 1, 0)
             End If
 

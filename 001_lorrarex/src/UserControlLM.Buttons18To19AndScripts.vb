@@ -97,14 +97,14 @@ Partial Public Class UserControlLM
                 ElseIf Button10.Content = "०"c Then
                     Me.TextBoxWord.SelectedText = Button18.Content
                 ElseIf Button10.Content = "अधिक" Then
-                    ' The follow-up offers are set before clearButtons2, which leaves Button17 and
+                    ' The follow-up offers are set before clearButtonsKeepFollowUps, which leaves Button17 and
                     ' Button19 alone, so they stay visible after the clear.
                     Button17.Content = Button18.Content & "ं"c
                     Button19.Content = Button18.Content & "ँ"c
                     If Me.TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button18.Content
                         Me.TextBoxWord.SelectedText = "े"
-                        Call clearButtons2()
+                        Call clearButtonsKeepFollowUps()
                     End If
                 ElseIf Button10.Content = "* अधिक *" Then
                     Button17.Content = ""
@@ -112,7 +112,7 @@ Partial Public Class UserControlLM
                     If Me.TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button18.Content
                         Me.TextBoxWord.SelectedText = "ॅ"
-                        Call clearButtons2()
+                        Call clearButtonsKeepFollowUps()
                     End If
                 Else
                     If Me.TextBoxWord.SelectionStart > 0 Then
@@ -285,9 +285,9 @@ Partial Public Class UserControlLM
                     If Me.TextBoxWord.SelectionStart > 0 Then
                         Button15.Content = Button19.Content
                         Me.TextBoxWord.SelectedText = "ै"
-                        Call clearButtons2()
+                        Call clearButtonsKeepFollowUps()
                     End If
-                    ' clearButtons2 does not clear Button19, so Button19.Content still holds the
+                    ' clearButtonsKeepFollowUps does not clear Button19, so Button19.Content still holds the
                     ' offered letter when these follow-ups are built.
                     Button17.Content = Button19.Content & "ं"c
                     Button19.Content = Button19.Content & "ँ"c
@@ -418,7 +418,7 @@ Partial Public Class UserControlLM
     ''' This is clearButtons without Button17, Button19 and the combination state. Callers use it
     ''' when those two buttons hold follow-up offers that must survive.
     ''' </summary>
-    Private Sub clearButtons2()
+    Private Sub clearButtonsKeepFollowUps()
         Button10.Content = ""
         Button11.Content = ""
         Button12.Content = ""
@@ -430,7 +430,7 @@ Partial Public Class UserControlLM
     ''' <summary>
     ''' This is clearButtons without resetting current and currentCount.
     ''' </summary>
-    Private Sub clearButtons3()
+    Private Sub clearButtonsKeepPending()
         Button10.Content = ""
         Button11.Content = ""
         Button12.Content = ""

@@ -59,7 +59,7 @@ Partial Public Class UserControlLM
         InitializeComponent()
     End Sub
 
-    Private Sub UserControl1_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
+    Private Sub UserControlLM_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
         ' Any other value, including 1, sets no script flag and calls none of the switch methods.
         If languageselected = 0 Then 'Sinhala 0 Devanagiri 3 Tamil 2
             sinhalaON = True

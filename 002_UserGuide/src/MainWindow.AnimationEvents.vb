@@ -17,12 +17,12 @@ Partial Public Class MainWindow
         If (languageselected = "sinhala") Then
 
             img3R.Visibility = Windows.Visibility.Visible
-            Dim fromXR As Double = 238
-            Dim toXR As Double = 476
-            Dim durationXR As New Duration(TimeSpan.FromSeconds(0.5))
+            Dim fromYR As Double = 238
+            Dim toYR As Double = 476
+            Dim durationYR As New Duration(TimeSpan.FromSeconds(0.5))
             ' Moves the image down by 476 - 238 = 238 units in half a second, about 476 units per
             ' second.
-            Dim daRR As New DoubleAnimation(fromXR, toXR, durationXR)
+            Dim daRR As New DoubleAnimation(fromYR, toYR, durationYR)
             ' SnapshotAndReplace drops any animation already running on this Y; because From is
             ' given, the image always jumps back to 238 first.
             TranslateDownRightDown.BeginAnimation(Media.TranslateTransform.YProperty, daRR, HandoffBehavior.SnapshotAndReplace)
@@ -53,18 +53,18 @@ Partial Public Class MainWindow
                 img3RDev.Visibility = Windows.Visibility.Visible
             End If
 
-            Dim fromXL As Double = 238
-            Dim toXL As Double = 476
-            Dim durationXL As New Duration(TimeSpan.FromSeconds(0.5))
+            Dim fromYL As Double = 238
+            Dim toYL As Double = 476
+            Dim durationYL As New Duration(TimeSpan.FromSeconds(0.5))
             ' Both Devanagari moves share the same 238 to 476 path and half-second duration, so
             ' the two images travel down in step.
-            Dim daLL As New DoubleAnimation(fromXL, toXL, durationXL)
+            Dim daLL As New DoubleAnimation(fromYL, toYL, durationYL)
             TranslateLeftDownDown.BeginAnimation(Media.TranslateTransform.YProperty, daLL, HandoffBehavior.SnapshotAndReplace)
 
-            Dim fromXR As Double = 238
-            Dim toXR As Double = 476
-            Dim durationXR As New Duration(TimeSpan.FromSeconds(0.5))
-            Dim daRR As New DoubleAnimation(fromXR, toXR, durationXR)
+            Dim fromYR As Double = 238
+            Dim toYR As Double = 476
+            Dim durationYR As New Duration(TimeSpan.FromSeconds(0.5))
+            Dim daRR As New DoubleAnimation(fromYR, toYR, durationYR)
             TranslateRightDownDown.BeginAnimation(Media.TranslateTransform.YProperty, daRR, HandoffBehavior.SnapshotAndReplace)
 
             ' The keys come back on as soon as both downward moves start, not when they finish, so

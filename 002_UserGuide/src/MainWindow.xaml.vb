@@ -84,7 +84,7 @@ Partial Public Class MainWindow
         ' Add any initialization after the InitializeComponent() call.
     End Sub
 
-    Private Sub Window1_Loaded(ByVal sender As Object, ByVal e As RoutedEventArgs) Handles Me.Loaded
+    Private Sub MainWindow_Loaded(ByVal sender As Object, ByVal e As RoutedEventArgs) Handles Me.Loaded
         ' As the default button, ButtonGuide is clicked when Enter is pressed in the window, which
         ' brings back the welcome instructions.
         ButtonGuide.IsDefault = True
