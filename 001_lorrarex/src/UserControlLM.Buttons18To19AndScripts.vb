@@ -97,8 +97,8 @@ Partial Public Class UserControlLM
                 ElseIf Button10.Content = "०"c Then
                     Me.TextBoxWord.SelectedText = Button18.Content
                 ElseIf Button10.Content = "अधिक" Then
-                    ' The follow-up offers are set before clearButtonsKeepFollowUps, which leaves Button17 and
-                    ' Button19 alone, so they stay visible after the clear.
+                    ' The follow-up offers are set before clearButtonsKeepFollowUps, which leaves
+                    ' Button17 and Button19 alone, so they stay visible after the clear.
                     Button17.Content = Button18.Content & "ं"c
                     Button19.Content = Button18.Content & "ँ"c
                     If Me.TextBoxWord.SelectionStart > 0 Then
@@ -287,8 +287,8 @@ Partial Public Class UserControlLM
                         Me.TextBoxWord.SelectedText = "ै"
                         Call clearButtonsKeepFollowUps()
                     End If
-                    ' clearButtonsKeepFollowUps does not clear Button19, so Button19.Content still holds the
-                    ' offered letter when these follow-ups are built.
+                    ' clearButtonsKeepFollowUps does not clear Button19, so Button19.Content still
+                    ' holds the offered letter when these follow-ups are built.
                     Button17.Content = Button19.Content & "ं"c
                     Button19.Content = Button19.Content & "ँ"c
                 ElseIf Button10.Content = "* अधिक *" Then
